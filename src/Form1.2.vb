@@ -3,6 +3,117 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private Sub txtCoas_id_Leave(sender As Object, e As EventArgs) Handles txtCoas_id.Leave, txtCoax_od.Leave, txtInv_freq.Leave, txtInv_r1.Leave, txtInv_r2.Leave, txtLnet_freq.Leave, txtLnet_r1.Leave, txtPI_freq.Leave, txtPI_r1.Leave, txtPI_r2.Leave, txtRev_freq.Leave, txtRev_r1.Leave, txtRev_r2.Leave, txtSplitCapR2.Leave, txtSplitCap_freq.Leave, txtSplitCap_q.Leave, txtSplitCap_r1.Leave, txtTL_coax_id.Leave, txtTL_coax_od.Leave
+        TextBoxIsNumewric(sender)
+    End Sub
+
+    ''' <summary>
+    ''' Shows a capacitive and an inductive reactance in ohms, and the capacitance in pF and
+    ''' inductance in uH that have them at F MHz.
+    ''' </summary>
+    Private Sub ShowReactances(F As Double, xc As Double, xl As Double, lblXc As Label, lblXl As Label, lblC As Label, lblL As Label)
+        Dim w As Double = 2 * Math.PI * F * 1000000
+        lblXc.Text = xc.ToString("f2") + " ohms"
+        lblXl.Text = xl.ToString("f2") + " ohms"
+        lblC.Text = (1 / (w * xc) * 1000000000000).ToString("f2") + " pf"
+        lblL.Text = (xl / w * 1000000).ToString("f2") + " uh"
+    End Sub
+
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        Dim r1, r2, q, F As Double
+        Dim a, xc2 As Double
+
+        r1 = txtSplitCap_r1.Text
+        r2 = txtSplitCapR2.Text
+        q = txtSplitCap_q.Text
+        F = txtSplitCap_freq.Text
+
+        ' L in series on the r1 side, C1 in series with r2, C2 shunt at their junction. For
+        ' example, 50 and 200 ohms, Q 10 and 7 MHz give XL 500, XC1 984.89 and XC2 994.96 ohms.
+        a = Math.Sqrt(r1 * (1 + q ^ 2) / r2 - 1)
+        ShowReactances(F, a * r2, q * r1, lblSplit_xc1, lblSplit_xl, lblSplit_c1, lblSplit_l)
+        xc2 = r1 * (1 + q ^ 2) / (q - a)
+        lblSplit_xc2.Text = xc2.ToString("f2") + " ohms"
+        lblSplit_c2.Text = (1 / (2 * Math.PI * F * xc2) * 1000000).ToString("f2") + " pf"
+    End Sub
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        Dim r1, r2, q As Double
+
+        r1 = txtRev_r1.Text
+        r2 = txtRev_r2.Text
+
+        ' r1 above r2: C shunt across r1, L in series to r2.
+        q = Math.Sqrt(r1 / r2 - 1)
+        ShowReactances(txtRev_freq.Text, r1 / q, q * r2, lblRev_xc1, lblRev_xl, lblRev_c1, lblRev_l)
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        Dim r1, r2, q As Double
+
+        r1 = txtLnet_r1.Text
+        r2 = txtLnet_r2.Text
+
+        ' r1 below r2: L in series from r1, C shunt across r2.
+        q = Math.Sqrt(r2 / r1 - 1)
+        ShowReactances(txtLnet_freq.Text, r2 / q, q * r1, lblLent_xc, lblLent_xl, lblLent_c1, lblLnet_l)
+    End Sub
+
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        Dim r1, r2, q As Double
+
+        r1 = txtInv_r1.Text
+        r2 = txtInv_r2.Text
+
+        ' r1 below r2: C in series from r1, L shunt across r2.
+        q = Math.Sqrt(r2 / r1 - 1)
+        ShowReactances(txtInv_freq.Text, q * r1, r2 / q, lblInv_xc, lblInv_xl, lblInv_c1, lblInv_l)
+    End Sub
+
+    Private Sub RadioButton31_Click(sender As Object, e As EventArgs) Handles RadioButton31.Click, RadioButton32.Click, RadioButton33.Click, RadioButton34.Click
+        ' Each dielectric's Tag holds its dielectric constant.
+        Dielectric = CType(sender, RadioButton).Tag
+    End Sub
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        Dim od, id As Double
+        Dim d, s As Double
+
+        od = txtCoax_od.Text        'shield inside diameter, inches
+        id = txtCoas_id.Text        'centre conductor diameter, inches
+
+        d = Math.Log10(od / id)
+        s = Math.Sqrt(Dielectric)
+
+        ' For example, 0.285 and 0.081 in on solid polyethylene give 49.72 ohms.
+        lblCoax_zo.Text = (138 / s * d).ToString("f2") + " ohms"
+        lblCoax_vf.Text = (1 / s).ToString("f2")
+        lblCoax_c.Text = (7.354 * Dielectric / d).ToString("f2") + " pf/ft"
+        lblCoax_l.Text = (0.1404 * d).ToString("f4") + " uh/ft"
+        lblCoax_td.Text = (1.016 * s).ToString("f2") + " ns/ft"
+        lblCoax_fc.Text = (11.8 / (s * Math.PI * (od + id) / 2)).ToString("f2") + " GHz"
+    End Sub
+
+    Private Sub RadioButton35_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton35.CheckedChanged
+        If RadioButton35.Checked Then
+            ' Back to coax, with the velocity factor of the dielectric still checked.
+            RadioButton39_Click(gb_coax.Controls.OfType(Of RadioButton).First(Function(rb) rb.Checked), e)
+        End If
+        gb_coax.Visible = RadioButton35.Checked
+    End Sub
+
+    Private Sub RadioButton36_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton36.CheckedChanged
+        If RadioButton36.Checked Then
+            VelocityFactor = 0.95
+        End If
+        gbParallel.Visible = RadioButton36.Checked
+    End Sub
+
+    Private Sub RadioButton39_Click(sender As Object, e As EventArgs) Handles RadioButton39.Click, RadioButton40.Click, RadioButton41.Click, RadioButton42.Click, RadioButton43.Click
+        ' Each coax dielectric's Tag holds its velocity factor, which Button14 reads.
+        VelocityFactor = CType(sender, RadioButton).Tag
+    End Sub
+
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         If appEnabled Then
             Dim v As Double

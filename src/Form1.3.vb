@@ -13,7 +13,8 @@ Partial Public Class Form1
         RadioButton56_Click(RadioButton56, e)
         RadioButton44_Click(RadioButton44, e)
         RadioButton46_Click(RadioButton46, e)
-        VelocityFactor = 0.66
+        RadioButton39_Click(RadioButton39, e)
+        RadioButton31_Click(RadioButton31, e)
 
         ' The home station that Button23 saved: the origin of bearings and distances.
         txtSun_Latitude.Text = GetSetting("AntCalc", "Settings", "Latitude", "0")

@@ -329,16 +329,16 @@ Partial Class Form1
         Label75 = Place(New Label, TabPage9, "L", 400, 160)
         lblInv_l = Place(New Label, TabPage9, "", 520, 160)
 
-        ' 10. Coax from its dimensions
+        ' 10. Coax from its dimensions: each dielectric's Tag holds its dielectric constant.
         Label68 = Place(New Label, TabPage10, "Shield inside diameter D (in)", 12, 40)
         txtCoax_od = Place(New TextBox, TabPage10, "", 220, 37)
         Label69 = Place(New Label, TabPage10, "Centre conductor diameter d (in)", 12, 70)
         txtCoas_id = Place(New TextBox, TabPage10, "", 220, 67)
         GroupBox10 = Place(New GroupBox, TabPage10, "Dielectric", 12, 110, 300, 140)
-        RadioButton31 = Place(New RadioButton With {.Checked = True}, GroupBox10, "Solid polyethylene (2.3)", 15, 22)
-        RadioButton32 = Place(New RadioButton, GroupBox10, "Foam polyethylene (1.5)", 15, 50)
-        RadioButton33 = Place(New RadioButton, GroupBox10, "PTFE (2.1)", 15, 78)
-        RadioButton34 = Place(New RadioButton, GroupBox10, "Air (1.0)", 15, 106)
+        RadioButton31 = Place(New RadioButton With {.Checked = True, .Tag = 2.3}, GroupBox10, "Solid polyethylene (2.3)", 15, 22)
+        RadioButton32 = Place(New RadioButton With {.Tag = 1.5}, GroupBox10, "Foam polyethylene (1.5)", 15, 50)
+        RadioButton33 = Place(New RadioButton With {.Tag = 2.1}, GroupBox10, "PTFE (2.1)", 15, 78)
+        RadioButton34 = Place(New RadioButton With {.Tag = 1.0}, GroupBox10, "Air (1.0)", 15, 106)
         Button13 = Place(New Button, TabPage10, "Calculate", 220, 265)
         GroupBox11 = Place(New GroupBox, TabPage10, "Results", 400, 10, 360, 200)
         Label70 = Place(New Label, GroupBox11, "Impedance", 15, 25)
@@ -355,6 +355,7 @@ Partial Class Form1
         lblCoax_fc = Place(New Label, GroupBox11, "", 170, 165)
 
         ' 11. Line impedance: the four line types share one spot, and only the chosen one shows.
+        ' Each coax dielectric's Tag holds its velocity factor.
         GroupBox12 = Place(New GroupBox, TabPage11, "Line type", 12, 6, 220, 140)
         RadioButton35 = Place(New RadioButton With {.Checked = True}, GroupBox12, "Coax", 15, 22)
         RadioButton36 = Place(New RadioButton, GroupBox12, "Parallel line", 15, 50)
@@ -366,11 +367,11 @@ Partial Class Form1
         Label81 = Place(New Label, gb_coax, "Shield inside diameter", 15, 55)
         txtTL_coax_od = Place(New TextBox, gb_coax, "", 185, 52)
         Label82 = Place(New Label, gb_coax, "Dielectric (velocity factor)", 15, 85)
-        RadioButton39 = Place(New RadioButton With {.Checked = True}, gb_coax, "Solid polyethylene (0.66)", 15, 108)
-        RadioButton40 = Place(New RadioButton, gb_coax, "PTFE (0.70)", 15, 134)
-        RadioButton41 = Place(New RadioButton, gb_coax, "Foam polyethylene (0.78)", 15, 160)
-        RadioButton42 = Place(New RadioButton, gb_coax, "Low-loss foam polyethylene (0.84)", 15, 186)
-        RadioButton43 = Place(New RadioButton, gb_coax, "Air (1.00)", 15, 212)
+        RadioButton39 = Place(New RadioButton With {.Checked = True, .Tag = 0.66}, gb_coax, "Solid polyethylene (0.66)", 15, 108)
+        RadioButton40 = Place(New RadioButton With {.Tag = 0.7}, gb_coax, "PTFE (0.70)", 15, 134)
+        RadioButton41 = Place(New RadioButton With {.Tag = 0.78}, gb_coax, "Foam polyethylene (0.78)", 15, 160)
+        RadioButton42 = Place(New RadioButton With {.Tag = 0.84}, gb_coax, "Low-loss foam polyethylene (0.84)", 15, 186)
+        RadioButton43 = Place(New RadioButton With {.Tag = 1.0}, gb_coax, "Air (1.00)", 15, 212)
         Button14 = Place(New Button, gb_coax, "Calculate", 185, 240)
         gbParallel = Place(New GroupBox With {.Visible = False}, TabPage11, "Parallel line", 242, 6, 300, 140)
         Label84 = Place(New Label, gbParallel, "Wire diameter d", 15, 25)

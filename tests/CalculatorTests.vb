@@ -20,6 +20,7 @@ Public Class CalculatorTests
         Using f = ShowForm(11)
             f.RadioButton37.PerformClick()
             Assert.True(f.gbShield.Visible)
+            Assert.False(f.gb_coax.Visible)
             TypeInto({f.txtTL_sh_id, f.txtTL_sh_od, f.txtTL_sh_sp}, "0.1", "1", "0.5")
             f.Button16.PerformClick()
             Assert.Equal("203.12 ohms", f.lblTL_zo.Text)
