@@ -794,7 +794,8 @@ Partial Public Class Form1
             Next
         Else
             ' If the region has no cities, fall back to every city in the country instead of an
-            ' empty list.
+            ' empty list, and look the chosen city up by country alone.
+            RegionCode = ""
             mySQLcmd = "select city from locations where `country`='" & MySqlHelper.EscapeString(CountryCode) & "'"
             mytable = ExeccuteMysqlQuery(mySQLcmd)
             For Each row As DataRow In mytable.Rows

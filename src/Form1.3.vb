@@ -28,6 +28,16 @@ Partial Public Class Form1
         Maps = {"m", "k", "h", "p"}
         MapType = 0
 
+        ' The city lookup's countries, when its database answers.
+        CountryList = New List(Of String)
+        isMysqlAlive = MySQLConnect()
+        If isMysqlAlive Then
+            For Each row As DataRow In ExeccuteMysqlQuery("select name from iso3166 order by name").Rows
+                CountryList.Add(row("name").ToString)
+            Next
+        End If
+        cboMiscCountry.Items.AddRange(CountryList.ToArray)
+
         appEnabled = True
     End Sub
 

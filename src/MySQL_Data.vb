@@ -24,7 +24,8 @@ Module MySQL_Data
 
     Public Function MySQLConnect() As Boolean
         Dim ret As Boolean
-        ConnStr = "Server=203.0.113.10;Uid=appuser;pwd=YOUR_PASSWORD;Database=countries;SslMode=None"
+        ' The connection string is the setting "countries" in App.config.
+        ConnStr = Configuration.ConfigurationManager.ConnectionStrings("countries").ConnectionString
         Try
             ' An empty Database means the connection has not been opened yet. Once it is set,
             ' further calls leave conn untouched and return False.

@@ -1,0 +1,66 @@
+Imports AntCalc
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' The city lookup against the running `countries` database (start-db.sh), chosen as a user
+''' chooses, from a home station at Newington, Connecticut.
+''' </summary>
+Public Class CityLookupTests
+
+    ''' <summary>
+    ''' MySQLConnect opens the process's one connection once: a fresh one lets this Form1 connect
+    ''' at start as the program's only form does.
+    ''' </summary>
+    Private Shared Function ShowConnectedForm() As Form1
+        MySQLClose()
+        conn = New MySqlConnection
+        Dim f = ShowForm(17)
+        TypeInto({f.txtSun_Latitude, f.txtSun_Longitude}, "41.6979", "-72.7237")
+        f.Button23.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub CountryStateAndCityShowThePlace()
+        Using f = ShowConnectedForm()
+            Assert.Equal({"Canada", "Monaco", "United States"}, f.cboMiscCountry.Items.Cast(Of String))
+            f.cboMiscCountry.SelectedItem = "United States"
+            Assert.True(f.cboMiscState.Enabled)
+            f.cboMiscState.SelectedItem = "New York"
+            Assert.Equal({"Albany", "Buffalo", "New York"}, f.cboMiscCity.Items.Cast(Of String))
+            f.cboMiscCity.SelectedItem = "New York"
+
+            Assert.Equal("New York, New York" & vbCrLf & "United States", f.lblSunCity.Text)
+            Assert.Equal(" Latitude: 40.712800  N040:42:46.08" & vbCrLf & "Longitude: -74.006000  W074:00:21.60", f.lblSunGeo.Text)
+            Dim sunrise, noon, sunset As Date
+            Call New SunriseAndSunset().CalculateSolarTimes(40.7128, -74.006, Date.Today.AddSeconds(1), sunrise, noon, sunset)
+            Assert.StartsWith("   Sunrise: " & sunrise.ToString("MM/dd/yyyy HH:mm") & " UTC" & vbCrLf, f.lblsunSunrise.Text)
+            Assert.Equal("Bearing to: 225    Bearing from: 44" & vbCrLf & "Distance: 95 sm     Locator: FN20XR", f.lblSunDistance.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CountryWithoutSubdivisionsListsItsCities()
+        Using f = ShowConnectedForm()
+            f.cboMiscCountry.SelectedItem = "Monaco"
+            Assert.False(f.cboMiscState.Enabled)
+            Assert.Equal({"La Condamine", "Monaco", "Monte-Carlo"}, f.cboMiscCity.Items.Cast(Of String))
+            f.cboMiscCity.SelectedItem = "Monte-Carlo"
+            Assert.StartsWith("Monte-Carlo, ", f.lblSunCity.Text)
+            Assert.EndsWith("Locator: JN33RR", f.lblSunDistance.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SubdivisionWithoutCitiesListsTheCountrysCities()
+        Using f = ShowConnectedForm()
+            f.cboMiscCountry.SelectedItem = "Canada"
+            f.cboMiscState.SelectedItem = "Nunavut"
+            Assert.Equal(8, f.cboMiscCity.Items.Count)
+            f.cboMiscCity.SelectedItem = "Montreal"
+            Assert.StartsWith("Montréal, ", f.lblSunCity.Text)
+            Assert.StartsWith("Bearing to: 351    Bearing from: 171", f.lblSunDistance.Text)
+        End Using
+    End Sub
+
+End Class
