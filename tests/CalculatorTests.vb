@@ -86,6 +86,10 @@ Public Class CalculatorTests
             f.RadioButton55.PerformClick()
             f.Button21.PerformClick()
             Assert.Equal("22.76 Kilometers", f.lblRH_d.Text)
+            f.RadioButton57.PerformClick()
+            f.txtRH_h.Text = "30.48"
+            f.Button21.PerformClick()
+            Assert.Equal("22.76 Kilometers", f.lblRH_d.Text)
         End Using
     End Sub
 
