@@ -32,9 +32,7 @@ Public Class CityLookupTests
 
             Assert.Equal("New York, New York" & vbCrLf & "United States", f.lblSunCity.Text)
             Assert.Equal(" Latitude: 40.712800  N040:42:46.08" & vbCrLf & "Longitude: -74.006000  W074:00:21.60", f.lblSunGeo.Text)
-            Dim sunrise, noon, sunset As Date
-            Call New SunriseAndSunset().CalculateSolarTimes(40.7128, -74.006, Date.Today.AddSeconds(1), sunrise, noon, sunset)
-            Assert.StartsWith("   Sunrise: " & sunrise.ToString("MM/dd/yyyy HH:mm") & " UTC" & vbCrLf, f.lblsunSunrise.Text)
+            Assert.StartsWith("   Sunrise: " & TodaysSunTimes(40.7128, -74.006)(0) & vbCrLf, f.lblsunSunrise.Text)
             Assert.Equal("Bearing to: 225    Bearing from: 44" & vbCrLf & "Distance: 95 sm     Locator: FN20XR", f.lblSunDistance.Text)
         End Using
     End Sub

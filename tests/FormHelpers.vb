@@ -38,6 +38,15 @@ Friend Module FormHelpers
     End Function
 
     ''' <summary>
+    ''' Today's sunrise, solar noon and sunset at a place, as Form1 shows them.
+    ''' </summary>
+    Function TodaysSunTimes(lat As Double, lon As Double) As String()
+        Dim sunrise, noon, sunset As Date
+        Call New SunriseAndSunset().CalculateSolarTimes(lat, lon, Date.Today.AddSeconds(1), sunrise, noon, sunset)
+        Return {sunrise, noon, sunset}.Select(Function(t) t.ToString("MM/dd/yyyy HH:mm") & " UTC").ToArray
+    End Function
+
+    ''' <summary>
     ''' Types each value into its box, in order.
     ''' </summary>
     Sub TypeInto(boxes As TextBox(), ParamArray values As String())

@@ -10,11 +10,7 @@ Public Class StationTests
         Using f = ShowForm(17)
             TypeInto({f.txtSun_Latitude, f.txtSun_Longitude}, "51.4779", "-0.0015")
             f.Button23.PerformClick()
-            Dim sunrise, noon, sunset As Date
-            Call New SunriseAndSunset().CalculateSolarTimes(51.4779, -0.0015, Date.Today.AddSeconds(1), sunrise, noon, sunset)
-            Assert.Equal(sunrise.ToString("MM/dd/yyyy HH:mm") & " UTC", f.lblSunrise.Text)
-            Assert.Equal(noon.ToString("MM/dd/yyyy HH:mm") & " UTC", f.lblSolarNoon.Text)
-            Assert.Equal(sunset.ToString("MM/dd/yyyy HH:mm") & " UTC", f.lblSunSet.Text)
+            Assert.Equal(TodaysSunTimes(51.4779, -0.0015), {f.lblSunrise.Text, f.lblSolarNoon.Text, f.lblSunSet.Text})
         End Using
         Using f = ShowForm(17)
             Assert.Equal("51.4779", f.txtSun_Latitude.Text)
