@@ -23,6 +23,7 @@ Partial Public Class Form1
         Dim r1, r2, q, F As Double
         Dim a, xc2 As Double
 
+        If Not {txtSplitCap_r1, txtSplitCapR2, txtSplitCap_q, txtSplitCap_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         r1 = txtSplitCap_r1.Text
         r2 = txtSplitCapR2.Text
         q = txtSplitCap_q.Text
@@ -40,6 +41,7 @@ Partial Public Class Form1
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim r1, r2, q As Double
 
+        If Not {txtRev_r1, txtRev_r2, txtRev_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         r1 = txtRev_r1.Text
         r2 = txtRev_r2.Text
 
@@ -51,6 +53,7 @@ Partial Public Class Form1
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         Dim r1, r2, q As Double
 
+        If Not {txtLnet_r1, txtLnet_r2, txtLnet_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         r1 = txtLnet_r1.Text
         r2 = txtLnet_r2.Text
 
@@ -62,6 +65,7 @@ Partial Public Class Form1
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Dim r1, r2, q As Double
 
+        If Not {txtInv_r1, txtInv_r2, txtInv_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         r1 = txtInv_r1.Text
         r2 = txtInv_r2.Text
 
@@ -79,6 +83,7 @@ Partial Public Class Form1
         Dim od, id As Double
         Dim d, s As Double
 
+        If Not {txtCoax_od, txtCoas_id}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         od = txtCoax_od.Text        'shield inside diameter, inches
         id = txtCoas_id.Text        'centre conductor diameter, inches
 
@@ -120,8 +125,9 @@ Partial Public Class Form1
             Dim d, z, rl As Double
             Dim id, od As Double
 
-            ' These implicit String-to-Double conversions throw InvalidCastException on empty or
-            ' non-numeric text.
+            ' The implicit String-to-Double conversions below throw InvalidCastException on empty
+            ' or non-numeric text, so each box is checked first.
+            If Not {txtTL_coax_id, txtTL_coax_od}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             id = txtTL_coax_id.Text
             od = txtTL_coax_od.Text
 
@@ -154,6 +160,7 @@ Partial Public Class Form1
         If appEnabled Then
             Dim d, s As Double
             Dim z As Double
+            If Not {txtTL_par_dia, txtTL_par_space}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             d = txtTL_par_dia.Text
             s = txtTL_par_space.Text
             ' Z = 276 * log10(2s/d), with s and d in the same unit. For example, d 0.1 and s 1
@@ -163,7 +170,7 @@ Partial Public Class Form1
             z = 276 * z
             lblTL_zo.Text = z.ToString("f2") + " ohms"
             lblTL_vf.Text = VelocityFactor.ToString("f2")
-            lblTL_e.Text = VelocityFactor.ToString("f2")
+            lblTL_e.Text = (1 / (VelocityFactor * VelocityFactor)).ToString("f2")
         End If
     End Sub
 
@@ -187,6 +194,7 @@ Partial Public Class Form1
             Dim d As Double
             Dim z As Double
             Dim t As Double
+            If Not {txtTL_sh_id, txtTL_sh_od, txtTL_sh_sp}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             id = txtTL_sh_id.Text
             od = txtTL_sh_od.Text
             sp = txtTL_sh_sp.Text
@@ -198,9 +206,9 @@ Partial Public Class Form1
             ' Without it Math.Log returns NaN.
             z = Math.Log(Math.Abs(2 * d * ((1 - nb) / (1 + nb)))) * 0.4343
             ' Fixes the shared VelocityFactor at 0.8 for this line type, replacing whatever
-            ' another selection left there.
+            ' another selection left there. t is the dielectric constant, 1 / VF^2.
             VelocityFactor = 0.8
-            t = 1 / Math.Sqrt(VelocityFactor)
+            t = 1 / (VelocityFactor * VelocityFactor)
             z = 276 * z / Math.Sqrt(t)
 
             lblTL_zo.Text = z.ToString("f2") + " ohms"
@@ -231,6 +239,7 @@ Partial Public Class Form1
         Dim Ls, F, k, Rs, Rd As Double
 
 
+        If Not {txtTL_pc_th, txtTL_PC_w}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         t = txtTL_pc_th.Text        'thickness
         w = txtTL_PC_w.Text         'strip width
 
@@ -304,6 +313,7 @@ Partial Public Class Form1
 
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         Dim zo, sp As Double
+        If Not TextBoxIsNumewric(txtCTL_zo) Then Exit Sub
         zo = txtCTL_zo.Text
         ' Solves Z = 276 log10(2s/d) for the spacing s. For example, c_di 0.0641 in and Z 300 give
         ' 10^1.087 = 12.22, so s = 0.39 in.
@@ -332,6 +342,7 @@ Partial Public Class Form1
             Dim xrf, xrd As Double
             Dim a, b, c1, c2, l, w As Double
 
+            If Not {txt3EL_r1, txt3EL_r2, txt3EL_freq, txt3EL_q}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             r1 = txt3EL_r1.Text
             r2 = txt3EL_r2.Text
             F = txt3EL_freq.Text
@@ -401,6 +412,7 @@ Partial Public Class Form1
         Dim di, rd, ml As Double
         Dim turns, xl As Double
 
+        If Not {txtMobile_freq, txtMobile_height, txtMobile_ant_dia, txtMobile_coil_dia, txtMobile_coil_len}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         F = txtMobile_freq.Text
         f_mhz = txtMobile_freq.Text
         ' A quarter wave in feet, with F in MHz; 7 MHz gives 33.43 ft.
@@ -437,7 +449,7 @@ Partial Public Class Form1
 
         rd = di / 2                 'di = coil diameter in inches
         'ld = length of coil in inches
-        turns = Math.Sqrt(ml * (9 * d + 10 * ld)) / rd
+        turns = Math.Sqrt(ml * (9 * rd + 10 * ld)) / rd
 
         lblmobile_c.Text = flc.ToString("f2") + " pf"
         lblMobile_xc.Text = xlc.ToString("f2") + " ohms"
@@ -481,6 +493,7 @@ Partial Public Class Form1
 
         ' sqrt(2h) gives statute miles for h in feet. rh_h scales the entered height and rh_d
         ' converts miles to the chosen unit. For example, 100 ft gives 14.14 mi, or 22.76 km.
+        If Not TextBoxIsNumewric(txtRH_h) Then Exit Sub
         h = txtRH_h.Text * rh_h
         D = Math.Sqrt(2 * h) * rh_d
 
@@ -588,6 +601,7 @@ Partial Public Class Form1
 
 
         If rbRes.Checked Then
+            If Not {txtTC_c, txtTC_l}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             c = txtTC_c.Text
             l = txtTC_l.Text
             ' With L in uH and C in pF, 1/(2 pi sqrt(LC)) comes out in GHz, so multiplying by 1000
@@ -599,6 +613,7 @@ Partial Public Class Form1
             msg = msg + "Given a capacitance of " + c.ToString("f2") + " pf " + "and inductance of " + l.ToString("f2") + " uH"
             lblTC_msg.Text = msg
         ElseIf rbCap.Checked Then
+            If Not {txtTC_l, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             l = txtTC_l.Text
             f = txtTC_f.Text
             ' 1e6 / (4 pi^2 f^2 L) is in pF for f in MHz and L in uH; 5.033 MHz with 10 uH gives
@@ -610,6 +625,7 @@ Partial Public Class Form1
             msg = msg + l.ToString("f2") + " uH of inductance is " + c.ToString("f2") + " pf"
             lblTC_msg.Text = msg
         ElseIf rbInd.Checked Then
+            If Not {txtTC_c, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             c = txtTC_c.Text
             f = txtTC_f.Text
             l = 4 * Math.PI * Math.PI * (f ^ 2) * c
@@ -619,6 +635,7 @@ Partial Public Class Form1
             msg = msg + c.ToString("f2") + " pf of capacitance is " + l.ToString("f2") + " uH"
             lblTC_msg.Text = msg
         ElseIf rbxc.Checked Then
+            If Not {txtTC_c, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             c = txtTC_c.Text
             ' Converted to farads and hertz so xc comes out in ohms; 100 pF at 7 MHz gives 227.4
             ' ohms.
@@ -631,6 +648,7 @@ Partial Public Class Form1
             msg = "The capacitive reactance of this circuit is " + xc.ToString("f2") + " ohms"
             lblTC_msg.Text = msg
         ElseIf rbxl.Checked Then
+            If Not {txtTC_l, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
             l = txtTC_l.Text
             ' Converted to henries; 10 uH at 7 MHz gives 439.8 ohms.
             l = l * 0.000001
@@ -671,6 +689,7 @@ Partial Public Class Form1
         Dim dtSunrise, dtSolarNoon, dtSunset As Date
         Dim lat, lon As Double
 
+        If Not {txtSun_Latitude, txtSun_Longitude}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
         lat = txtSun_Latitude.Text
         lon = txtSun_Longitude.Text
         Call DoSun(lat, lon, dtSunrise, dtSolarNoon, dtSunset)
@@ -695,7 +714,7 @@ Partial Public Class Form1
         Dim sun As New SunriseAndSunset
 
         ' Passes today's local date, at one second past midnight, as the day for the solar times.
-        Dim dt As Date = CDate(Date.Now.ToString("MM/dd/yyyy 00:00:01"))
+        Dim dt As Date = Date.Today.AddSeconds(1)
 
         sun.CalculateSolarTimes(lat, lon, dt, dtSunrise, dtSolarNoon, dtSunset)
 
@@ -776,9 +795,9 @@ Partial Public Class Form1
 
         ' first get region code from selected state
         If CountryCode = "US" Then
-            mySQLcmd = "select region from iso3166_2 where `name`='" & selected & "'"
+            mySQLcmd = "select region from iso3166_2 where `name`='" & selected & "' and `country`='" & MySqlHelper.EscapeString(CountryCode) & "'"
         Else
-            mySQLcmd = "select region from fips_104 where `name`='" & selected & "'"
+            mySQLcmd = "select region from fips_104 where `name`='" & selected & "' and `country`='" & MySqlHelper.EscapeString(CountryCode) & "'"
         End If
         mytable = ExeccuteMysqlQuery(mySQLcmd)
         ' RegionCode is stored already escaped, and the city queries below and in
@@ -888,7 +907,7 @@ Partial Public Class Form1
             ' googlemap is a template whose tokens latitude, longitude, _zm and _map are replaced.
             ' The scroll bar value fills _zm. The same build appears in VScrollBar1_Scroll and
             ' RadioButton58_Click, so keep all three in step.
-            urlstr = googlemap.Replace("latitude", station.Lat.ToString).Replace("longitude", station.Long.ToString).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
+            urlstr = googlemap.Replace("latitude", station.Lat.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("longitude", station.Long.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
             Dim uri1 As New Uri(urlstr)
             WebBrowser1.Url = uri1
         End If
@@ -898,7 +917,7 @@ Partial Public Class Form1
     Private Sub VScrollBar1_Scroll(sender As Object, e As ScrollEventArgs) Handles VScrollBar1.Scroll
         Dim urlstr As String
         Dim uri1 As Uri
-        urlstr = googlemap.Replace("latitude", station.Lat.ToString).Replace("longitude", station.Long.ToString).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
+        urlstr = googlemap.Replace("latitude", station.Lat.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("longitude", station.Long.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
         uri1 = New Uri(urlstr)
         WebBrowser1.Url = uri1
     End Sub
@@ -909,7 +928,7 @@ Partial Public Class Form1
         ' One handler serves four buttons, and each button's Tag selects the Maps entry.
         MapType = rb.Tag
 
-        Dim urlstr As String = googlemap.Replace("latitude", station.Lat.ToString).Replace("longitude", station.Long.ToString).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
+        Dim urlstr As String = googlemap.Replace("latitude", station.Lat.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("longitude", station.Long.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
         Dim uri1 As New Uri(urlstr)
         WebBrowser1.Url = uri1
     End Sub

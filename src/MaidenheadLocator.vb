@@ -10,7 +10,7 @@ Public Class MaidenheadLocator
         Public [Long] As Double
 
         Public Overrides Function ToString() As String
-            Return Lat.ToString(".") + If(Lat >= 0, "N", "S") + " " + [Long].ToString(".") + If([Long] >= 0, "E", "W")
+            Return Math.Abs(Lat).ToString("f6") + If(Lat >= 0, "N", "S") + " " + Math.Abs([Long]).ToString("f6") + If([Long] >= 0, "E", "W")
         End Function
 
         ''' <summary>

@@ -27,14 +27,15 @@ Module MySQL_Data
         ' The connection string is the setting "countries" in App.config.
         ConnStr = Configuration.ConfigurationManager.ConnectionStrings("countries").ConnectionString
         Try
-            ' An empty Database means the connection has not been opened yet. Once it is set,
-            ' further calls leave conn untouched and return False.
-            If conn.Database = "" Then
+            ' A connection that is not open (never opened, closed, or a failed attempt) is opened.
+            ' An open one is left untouched and the call returns False.
+            If conn.State <> ConnectionState.Open Then
                 conn.ConnectionString = ConnStr
                 conn.Open()
                 ret = True
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             ret = False
         End Try
         Return ret
@@ -49,9 +50,13 @@ Module MySQL_Data
         Dim cmd As New MySqlCommand(sql, conn)
         Dim data As MySqlDataReader = cmd.ExecuteReader()
 
-        dt.Load(data)
-        ' The reader is closed so that the shared connection can run its next command.
-        data.Close()
+        Try
+            dt.Load(data)
+        Finally
+            ' The reader is closed, even when loading fails, so that the shared connection can run
+            ' its next command.
+            data.Close()
+        End Try
         Return dt
 
     End Function

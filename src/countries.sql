@@ -36,7 +36,9 @@ CREATE TABLE locations (
 ) CHARACTER SET utf8mb4;
 
 INSERT INTO iso3166 (name, region) VALUES
+    ('Belgium', 'BE'),
     ('Canada', 'CA'),
+    ('Luxembourg', 'LU'),
     ('Monaco', 'MC'),
     ('United States', 'US');
 
@@ -46,13 +48,17 @@ INSERT INTO iso3166_2 (country, region, name) VALUES
     ('US', 'NY', 'New York'),
     ('US', 'TX', 'Texas');
 
--- Nunavut has no cities here: choosing it lists all of Canada's.
+-- Nunavut has no cities here: choosing it lists all of Canada's. Luxembourg is the name of a
+-- Belgian province and of a district of Luxembourg.
 INSERT INTO fips_104 (country, region, name) VALUES
+    ('BE', '06', 'Luxembourg'),
     ('CA', '01', 'Alberta'),
     ('CA', '02', 'British Columbia'),
     ('CA', '08', 'Ontario'),
     ('CA', '10', 'Quebec'),
-    ('CA', '14', 'Nunavut');
+    ('CA', '14', 'Nunavut'),
+    ('LU', '01', 'Diekirch'),
+    ('LU', '03', 'Luxembourg');
 
 INSERT INTO locations (country, region, city, accentcity, latitude, longitude) VALUES
     ('US', 'CA', 'Los Angeles', 'Los Angeles', 34.0522, -118.2437),
@@ -72,6 +78,9 @@ INSERT INTO locations (country, region, city, accentcity, latitude, longitude) V
     ('CA', '08', 'Toronto', 'Toronto', 43.6532, -79.3832),
     ('CA', '10', 'Montreal', 'Montréal', 45.5017, -73.5673),
     ('CA', '10', 'Quebec', 'Québec', 46.8139, -71.208),
+    ('BE', '06', 'Arlon', 'Arlon', 49.6833, 5.8167),
+    ('LU', '01', 'Diekirch', 'Diekirch', 49.8678, 6.1597),
+    ('LU', '03', 'Luxembourg', 'Luxembourg', 49.6117, 6.13),
     ('MC', '00', 'La Condamine', 'La Condamine', 43.7347, 7.4206),
     ('MC', '00', 'Monaco', 'Monaco', 43.7384, 7.4246),
     ('MC', '00', 'Monte-Carlo', 'Monte-Carlo', 43.7396, 7.4276);

@@ -12,6 +12,10 @@ Public Class CalculatorTests
             f.Button14.PerformClick()
             Assert.Equal("49.55 ohms", f.lblTL_zo.Text)
             Assert.Equal("0.66", f.lblTL_vf.Text)
+
+            f.txtTL_coax_id.Text = ""
+            Assert.Equal({"Entry Error"}, CloseMessageBoxes(Sub() f.Button14.PerformClick()))
+            Assert.Equal("49.55 ohms", f.lblTL_zo.Text)
         End Using
     End Sub
 
@@ -23,8 +27,9 @@ Public Class CalculatorTests
             Assert.False(f.gb_coax.Visible)
             TypeInto({f.txtTL_sh_id, f.txtTL_sh_od, f.txtTL_sh_sp}, "0.1", "1", "0.5")
             f.Button16.PerformClick()
-            Assert.Equal("203.12 ohms", f.lblTL_zo.Text)
+            Assert.Equal("171.82 ohms", f.lblTL_zo.Text)
             Assert.Equal("0.80", f.lblTL_vf.Text)
+            Assert.Equal("1.56", f.lblTL_e.Text)
         End Using
     End Sub
 
@@ -70,6 +75,7 @@ Public Class CalculatorTests
             f.Button20.PerformClick()
             Assert.Equal("29.14 pf", f.lblmobile_c.Text)
             Assert.Equal("17.74 uh", f.lblMobile_l.Text)
+            Assert.Equal("29.5", f.lblMobile_turns.Text)
 
             TypeInto(boxes, "60", "1", "0.5", "2", "4")
             Assert.Equal({"Frequency Error"}, CloseMessageBoxes(Sub() f.Button20.PerformClick()))

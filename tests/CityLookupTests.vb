@@ -1,5 +1,4 @@
 Imports AntCalc
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' The city lookup against the running `countries` database (start-db.sh), chosen as a user
@@ -8,12 +7,11 @@ Imports MySql.Data.MySqlClient
 Public Class CityLookupTests
 
     ''' <summary>
-    ''' MySQLConnect opens the process's one connection once: a fresh one lets this Form1 connect
-    ''' at start as the program's only form does.
+    ''' A Form1 that connects at start, as the program's only form does, after the connection was
+    ''' closed.
     ''' </summary>
     Private Shared Function ShowConnectedForm() As Form1
         MySQLClose()
-        conn = New MySqlConnection
         Dim f = ShowForm(17)
         TypeInto({f.txtSun_Latitude, f.txtSun_Longitude}, "41.6979", "-72.7237")
         f.Button23.PerformClick()
@@ -23,7 +21,7 @@ Public Class CityLookupTests
     <Fact>
     Public Sub CountryStateAndCityShowThePlace()
         Using f = ShowConnectedForm()
-            Assert.Equal({"Canada", "Monaco", "United States"}, f.cboMiscCountry.Items.Cast(Of String))
+            Assert.Equal({"Belgium", "Canada", "Luxembourg", "Monaco", "United States"}, f.cboMiscCountry.Items.Cast(Of String))
             f.cboMiscCountry.SelectedItem = "United States"
             Assert.True(f.cboMiscState.Enabled)
             f.cboMiscState.SelectedItem = "New York"
@@ -59,6 +57,30 @@ Public Class CityLookupTests
             Assert.StartsWith("Montréal, ", f.lblSunCity.Text)
             Assert.StartsWith("Bearing to: 351    Bearing from: 171", f.lblSunDistance.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SubdivisionNamedAsInAnotherCountryListsItsOwnCities()
+        Using f = ShowConnectedForm()
+            f.cboMiscCountry.SelectedItem = "Luxembourg"
+            f.cboMiscState.SelectedItem = "Luxembourg"
+            Assert.Equal({"Luxembourg"}, f.cboMiscCity.Items.Cast(Of String))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AReadThatFailsLeavesTheConnectionForTheNextQuery()
+        Using f = ShowConnectedForm()
+            Assert.ThrowsAny(Of Exception)(Function() ExeccuteMysqlQuery("select cast('0000-00-00' as datetime)"))
+            f.cboMiscCountry.SelectedItem = "Monaco"
+            Assert.Equal(3, f.cboMiscCity.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LatLongTextShowsDegreesAndHemisphere()
+        Dim place As New MaidenheadLocator.LatLong With {.Lat = -33.8688, .Long = 151.2093}
+        Assert.Equal("33.868800S 151.209300E", place.ToString)
     End Sub
 
 End Class

@@ -7,15 +7,22 @@ Public Class StationTests
 
     <Fact>
     Public Sub HomeStationSunTimesAreSavedForTheNextStart()
-        Using f = ShowForm(17)
-            TypeInto({f.txtSun_Latitude, f.txtSun_Longitude}, "51.4779", "-0.0015")
-            f.Button23.PerformClick()
-            Assert.Equal(TodaysSunTimes(51.4779, -0.0015), {f.lblSunrise.Text, f.lblSolarNoon.Text, f.lblSunSet.Text})
-        End Using
-        Using f = ShowForm(17)
-            Assert.Equal("51.4779", f.txtSun_Latitude.Text)
-            Assert.Equal("-0.0015", f.txtSun_Longitude.Text)
-        End Using
+        ' On a system whose dates read day first.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Using f = ShowForm(17)
+                TypeInto({f.txtSun_Latitude, f.txtSun_Longitude}, "51.4779", "-0.0015")
+                f.Button23.PerformClick()
+                Assert.Equal(TodaysSunTimes(51.4779, -0.0015), {f.lblSunrise.Text, f.lblSolarNoon.Text, f.lblSunSet.Text})
+            End Using
+            Using f = ShowForm(17)
+                Assert.Equal("51.4779", f.txtSun_Latitude.Text)
+                Assert.Equal("-0.0015", f.txtSun_Longitude.Text)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
