@@ -491,9 +491,9 @@ Partial Public Class Form1
         Dim D As Double
         Dim h As Double
 
+        If Not TextBoxIsNumewric(txtRH_h) Then Exit Sub
         ' sqrt(2h) gives statute miles for h in feet. rh_h scales the entered height and rh_d
         ' converts miles to the chosen unit. For example, 100 ft gives 14.14 mi, or 22.76 km.
-        If Not TextBoxIsNumewric(txtRH_h) Then Exit Sub
         h = txtRH_h.Text * rh_h
         D = Math.Sqrt(2 * h) * rh_d
 
