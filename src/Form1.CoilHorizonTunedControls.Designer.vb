@@ -23,7 +23,7 @@ Partial Class Form1
     Friend WithEvents lblMobile_res As Label
     Friend WithEvents lblMobile_turns As Label
     Friend WithEvents lblMobile_dia As Label
-    Friend WithEvents lblModile_len As Label
+    Friend WithEvents lblMobile_len As Label
     Friend WithEvents Label130 As Label
     Friend WithEvents Label129 As Label
     Friend WithEvents Label128 As Label
@@ -31,14 +31,14 @@ Partial Class Form1
     Friend WithEvents Label126 As Label
     Friend WithEvents lblMobile_l As Label
     Friend WithEvents lblMobile_xc As Label
-    Friend WithEvents lblmobile_c As Label
+    Friend WithEvents lblMobile_c As Label
     Friend WithEvents Label121 As Label
     Friend WithEvents Label122 As Label
     Friend WithEvents Label120 As Label
     Friend WithEvents Button20 As Button
     Friend WithEvents Label119 As Label
     Friend WithEvents Label118 As Label
-    Friend WithEvents label117 As Label
+    Friend WithEvents Label117 As Label
     Friend WithEvents Label116 As Label
     Friend WithEvents txtMobile_coil_len As TextBox
     Friend WithEvents txtMobile_coil_dia As TextBox

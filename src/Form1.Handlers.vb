@@ -3,8 +3,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtCoas_id_Leave(sender As Object, e As EventArgs) Handles txtCoas_id.Leave, txtCoax_od.Leave, txtInv_freq.Leave, txtInv_r1.Leave, txtInv_r2.Leave, txtLnet_freq.Leave, txtLnet_r1.Leave, txtPI_freq.Leave, txtPI_r1.Leave, txtPI_r2.Leave, txtRev_freq.Leave, txtRev_r1.Leave, txtRev_r2.Leave, txtSplitCapR2.Leave, txtSplitCap_freq.Leave, txtSplitCap_q.Leave, txtSplitCap_r1.Leave, txtTL_coax_id.Leave, txtTL_coax_od.Leave
-        TextBoxIsNumewric(sender)
+    Private Sub txtCoas_id_Leave(sender As Object, e As EventArgs) Handles txtCoax_id.Leave, txtCoax_od.Leave, txtInv_freq.Leave, txtInv_r1.Leave, txtInv_r2.Leave, txtLnet_freq.Leave, txtLnet_r1.Leave, txtPI_freq.Leave, txtPI_r1.Leave, txtPI_r2.Leave, txtRev_freq.Leave, txtRev_r1.Leave, txtRev_r2.Leave, txtSplitCapR2.Leave, txtSplitCap_freq.Leave, txtSplitCap_q.Leave, txtSplitCap_r1.Leave, txtTL_coax_id.Leave, txtTL_coax_od.Leave
+        TextBoxIsNumeric(sender)
     End Sub
 
     ''' <summary>
@@ -23,7 +23,7 @@ Partial Public Class Form1
         Dim r1, r2, q, F As Double
         Dim a, xc2 As Double
 
-        If Not {txtSplitCap_r1, txtSplitCapR2, txtSplitCap_q, txtSplitCap_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtSplitCap_r1, txtSplitCapR2, txtSplitCap_q, txtSplitCap_freq}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         r1 = txtSplitCap_r1.Text
         r2 = txtSplitCapR2.Text
         q = txtSplitCap_q.Text
@@ -41,7 +41,7 @@ Partial Public Class Form1
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim r1, r2, q As Double
 
-        If Not {txtRev_r1, txtRev_r2, txtRev_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtRev_r1, txtRev_r2, txtRev_freq}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         r1 = txtRev_r1.Text
         r2 = txtRev_r2.Text
 
@@ -53,19 +53,19 @@ Partial Public Class Form1
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         Dim r1, r2, q As Double
 
-        If Not {txtLnet_r1, txtLnet_r2, txtLnet_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtLnet_r1, txtLnet_r2, txtLnet_freq}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         r1 = txtLnet_r1.Text
         r2 = txtLnet_r2.Text
 
         ' r1 below r2: L in series from r1, C shunt across r2.
         q = Math.Sqrt(r2 / r1 - 1)
-        ShowReactances(txtLnet_freq.Text, r2 / q, q * r1, lblLent_xc, lblLent_xl, lblLent_c1, lblLnet_l)
+        ShowReactances(txtLnet_freq.Text, r2 / q, q * r1, lblLnet_xc, lblLnet_xl, lblLnet_c1, lblLnet_l)
     End Sub
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Dim r1, r2, q As Double
 
-        If Not {txtInv_r1, txtInv_r2, txtInv_freq}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtInv_r1, txtInv_r2, txtInv_freq}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         r1 = txtInv_r1.Text
         r2 = txtInv_r2.Text
 
@@ -83,9 +83,9 @@ Partial Public Class Form1
         Dim od, id As Double
         Dim d, s As Double
 
-        If Not {txtCoax_od, txtCoas_id}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtCoax_od, txtCoax_id}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         od = txtCoax_od.Text        'shield inside diameter, inches
-        id = txtCoas_id.Text        'centre conductor diameter, inches
+        id = txtCoax_id.Text        'centre conductor diameter, inches
 
         d = Math.Log10(od / id)
         s = Math.Sqrt(Dielectric)
@@ -127,7 +127,7 @@ Partial Public Class Form1
 
             ' The implicit String-to-Double conversions below throw InvalidCastException on empty
             ' or non-numeric text, so each box is checked first.
-            If Not {txtTL_coax_id, txtTL_coax_od}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTL_coax_id, txtTL_coax_od}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             id = txtTL_coax_id.Text
             od = txtTL_coax_od.Text
 
@@ -149,18 +149,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txtTL_par_dia_Leave(sender As Object, e As EventArgs) Handles txtTL_par_dia.Leave
-        TextBoxIsNumewric(txtTL_par_dia)
+        TextBoxIsNumeric(txtTL_par_dia)
     End Sub
 
     Private Sub txtTL_par_space_Leave(sender As Object, e As EventArgs) Handles txtTL_par_space.Leave
-        TextBoxIsNumewric(txtTL_par_space)
+        TextBoxIsNumeric(txtTL_par_space)
     End Sub
 
     Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         If appEnabled Then
             Dim d, s As Double
             Dim z As Double
-            If Not {txtTL_par_dia, txtTL_par_space}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTL_par_dia, txtTL_par_space}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             d = txtTL_par_dia.Text
             s = txtTL_par_space.Text
             ' Z = 276 * log10(2s/d), with s and d in the same unit. For example, d 0.1 and s 1
@@ -194,7 +194,7 @@ Partial Public Class Form1
             Dim d As Double
             Dim z As Double
             Dim t As Double
-            If Not {txtTL_sh_id, txtTL_sh_od, txtTL_sh_sp}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTL_sh_id, txtTL_sh_od, txtTL_sh_sp}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             id = txtTL_sh_id.Text
             od = txtTL_sh_od.Text
             sp = txtTL_sh_sp.Text
@@ -218,20 +218,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub RadioButton44_Click(sender As Object, e As EventArgs) Handles RadioButton44.Click
-        ' Button17_Click reads gl and shows it in lblTL_e.
-        gl = 4.8
+        ' Button17_Click reads BoardDielectric and shows it in lblTL_e.
+        BoardDielectric = 4.8
     End Sub
 
     Private Sub RadioButton45_Click(sender As Object, e As EventArgs) Handles RadioButton45.Click
-        gl = 2.5
+        BoardDielectric = 2.5
     End Sub
 
     Private Sub txtTL_pc_th_Leave(sender As Object, e As EventArgs) Handles txtTL_pc_th.Leave
-        TextBoxIsNumewric(txtTL_pc_th)
+        TextBoxIsNumeric(txtTL_pc_th)
     End Sub
 
     Private Sub txtTL_PC_w_Leave(sender As Object, e As EventArgs) Handles txtTL_PC_w.Leave
-        TextBoxIsNumewric(txtTL_PC_w)
+        TextBoxIsNumeric(txtTL_PC_w)
     End Sub
 
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
@@ -239,26 +239,27 @@ Partial Public Class Form1
         Dim Ls, F, k, Rs, Rd As Double
 
 
-        If Not {txtTL_pc_th, txtTL_PC_w}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtTL_pc_th, txtTL_PC_w}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         t = txtTL_pc_th.Text        'thickness
         w = txtTL_PC_w.Text         'strip width
 
         ' t and w enter only as ratios, so any common unit works. For example, w 0.1, t 0.062 and
-        ' gl 4.8 give 106.7 ohms before the dielectric term, Rd 0.374, and 77.67 ohms after.
-        sps = w * Math.Sqrt(gl)
+        ' BoardDielectric 4.8 give 106.7 ohms before the dielectric term, Rd 0.374, and 77.67 ohms
+        ' after.
+        sps = w * Math.Sqrt(BoardDielectric)
         Ls = t / sps                'line spz
         Rs = 377 * Ls
 
         'Dielectric effects
         F = (w / t) ^ -0.836
-        k = 1.735 * (gl ^ -0.724)
+        k = 1.735 * (BoardDielectric ^ -0.724)
         Rd = F * k
 
         Rs /= (1 + Rd)
 
         lblTL_zo.Text = Rs.ToString("f2") + " ohms"
         lblTL_vf.Text = VelocityFactor.ToString("f2")
-        lblTL_e.Text = gl.ToString("f2")
+        lblTL_e.Text = BoardDielectric.ToString("f2")
 
     End Sub
 
@@ -277,7 +278,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txtCTL_di_Leave(sender As Object, e As EventArgs) Handles txtCTL_di.Leave
-        If TextBoxIsNumewric(txtCTL_di) Then
+        If TextBoxIsNumeric(txtCTL_di) Then
             ' Only a numeric entry replaces c_di; otherwise the previous diameter stays.
             c_di = txtCTL_di.Text
         End If
@@ -308,12 +309,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txtCTL_zo_Leave(sender As Object, e As EventArgs) Handles txtCTL_zo.Leave
-        TextBoxIsNumewric(txtCTL_zo)
+        TextBoxIsNumeric(txtCTL_zo)
     End Sub
 
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         Dim zo, sp As Double
-        If Not TextBoxIsNumewric(txtCTL_zo) Then Exit Sub
+        If Not TextBoxIsNumeric(txtCTL_zo) Then Exit Sub
         zo = txtCTL_zo.Text
         ' Solves Z = 276 log10(2s/d) for the spacing s. For example, c_di 0.0641 in and Z 300 give
         ' 10^1.087 = 12.22, so s = 0.39 in.
@@ -325,15 +326,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txt3EL_r1_Leave(sender As Object, e As EventArgs) Handles txt3EL_r1.Leave
-        TextBoxIsNumewric(txt3EL_r1)
+        TextBoxIsNumeric(txt3EL_r1)
     End Sub
 
     Private Sub txt3EL_r2_Leave(sender As Object, e As EventArgs) Handles txt3EL_r2.Leave
-        TextBoxIsNumewric(txt3EL_r2)
+        TextBoxIsNumeric(txt3EL_r2)
     End Sub
 
     Private Sub txt3EL_freq_Leave(sender As Object, e As EventArgs) Handles txt3EL_freq.Leave
-        TextBoxIsNumewric(txt3EL_freq)
+        TextBoxIsNumeric(txt3EL_freq)
     End Sub
 
     Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
@@ -342,7 +343,7 @@ Partial Public Class Form1
             Dim xrf, xrd As Double
             Dim a, b, c1, c2, l, w As Double
 
-            If Not {txt3EL_r1, txt3EL_r2, txt3EL_freq, txt3EL_q}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txt3EL_r1, txt3EL_r2, txt3EL_freq, txt3EL_q}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             r1 = txt3EL_r1.Text
             r2 = txt3EL_r2.Text
             F = txt3EL_freq.Text
@@ -378,27 +379,27 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txt3EL_q_Leave(sender As Object, e As EventArgs) Handles txt3EL_q.Leave
-        TextBoxIsNumewric(txt3EL_q)
+        TextBoxIsNumeric(txt3EL_q)
     End Sub
 
     Private Sub txtMobile_freq_Leave(sender As Object, e As EventArgs) Handles txtMobile_freq.Leave
-        TextBoxIsNumewric(txtMobile_freq)
+        TextBoxIsNumeric(txtMobile_freq)
     End Sub
 
     Private Sub txtMobile_height_Leave(sender As Object, e As EventArgs) Handles txtMobile_height.Leave
-        TextBoxIsNumewric(txtMobile_height)
+        TextBoxIsNumeric(txtMobile_height)
     End Sub
 
     Private Sub txtMobile_ant_dia_Leave(sender As Object, e As EventArgs) Handles txtMobile_ant_dia.Leave
-        TextBoxIsNumewric(txtMobile_ant_dia)
+        TextBoxIsNumeric(txtMobile_ant_dia)
     End Sub
 
     Private Sub txtMobile_coil_dia_Leave(sender As Object, e As EventArgs) Handles txtMobile_coil_dia.Leave
-        TextBoxIsNumewric(txtMobile_coil_dia)
+        TextBoxIsNumeric(txtMobile_coil_dia)
     End Sub
 
     Private Sub txtMobile_coil_len_Leave(sender As Object, e As EventArgs) Handles txtMobile_coil_len.Leave
-        TextBoxIsNumewric(txtMobile_coil_len)
+        TextBoxIsNumeric(txtMobile_coil_len)
     End Sub
 
     Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
@@ -412,7 +413,7 @@ Partial Public Class Form1
         Dim di, rd, ml As Double
         Dim turns, xl As Double
 
-        If Not {txtMobile_freq, txtMobile_height, txtMobile_ant_dia, txtMobile_coil_dia, txtMobile_coil_len}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtMobile_freq, txtMobile_height, txtMobile_ant_dia, txtMobile_coil_dia, txtMobile_coil_len}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         F = txtMobile_freq.Text
         f_mhz = txtMobile_freq.Text
         ' A quarter wave in feet, with F in MHz; 7 MHz gives 33.43 ft.
@@ -451,10 +452,10 @@ Partial Public Class Form1
         'ld = length of coil in inches
         turns = Math.Sqrt(ml * (9 * rd + 10 * ld)) / rd
 
-        lblmobile_c.Text = flc.ToString("f2") + " pf"
+        lblMobile_c.Text = flc.ToString("f2") + " pf"
         lblMobile_xc.Text = xlc.ToString("f2") + " ohms"
         lblMobile_l.Text = ml.ToString("f2") + " uh"
-        lblModile_len.Text = ld.ToString("f2") + " in"
+        lblMobile_len.Text = ld.ToString("f2") + " in"
         lblMobile_dia.Text = di.ToString("f2") + " in"
         lblMobile_turns.Text = turns.ToString("f1")
         lblMobile_res.Text = xl.ToString("f2") + " ohms"
@@ -484,14 +485,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txtRH_h_Leave(sender As Object, e As EventArgs) Handles txtRH_h.Leave
-        TextBoxIsNumewric(txtRH_h)
+        TextBoxIsNumeric(txtRH_h)
     End Sub
 
     Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         Dim D As Double
         Dim h As Double
 
-        If Not TextBoxIsNumewric(txtRH_h) Then Exit Sub
+        If Not TextBoxIsNumeric(txtRH_h) Then Exit Sub
         ' sqrt(2h) gives statute miles for h in feet. rh_h scales the entered height and rh_d
         ' converts miles to the chosen unit. For example, 100 ft gives 14.14 mi, or 22.76 km.
         h = txtRH_h.Text * rh_h
@@ -581,15 +582,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txtTC_f_Leave(sender As Object, e As EventArgs) Handles txtTC_f.Leave
-        TextBoxIsNumewric(txtTC_f)
+        TextBoxIsNumeric(txtTC_f)
     End Sub
 
     Private Sub txtTC_c_Leave(sender As Object, e As EventArgs) Handles txtTC_c.Leave
-        TextBoxIsNumewric(txtTC_c)
+        TextBoxIsNumeric(txtTC_c)
     End Sub
 
     Private Sub txtTC_l_Leave(sender As Object, e As EventArgs) Handles txtTC_l.Leave
-        TextBoxIsNumewric(txtTC_l)
+        TextBoxIsNumeric(txtTC_l)
     End Sub
 
     Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
@@ -601,7 +602,7 @@ Partial Public Class Form1
 
 
         If rbRes.Checked Then
-            If Not {txtTC_c, txtTC_l}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTC_c, txtTC_l}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             c = txtTC_c.Text
             l = txtTC_l.Text
             ' With L in uH and C in pF, 1/(2 pi sqrt(LC)) comes out in GHz, so multiplying by 1000
@@ -613,7 +614,7 @@ Partial Public Class Form1
             msg = msg + "Given a capacitance of " + c.ToString("f2") + " pf " + "and inductance of " + l.ToString("f2") + " uH"
             lblTC_msg.Text = msg
         ElseIf rbCap.Checked Then
-            If Not {txtTC_l, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTC_l, txtTC_f}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             l = txtTC_l.Text
             f = txtTC_f.Text
             ' 1e6 / (4 pi^2 f^2 L) is in pF for f in MHz and L in uH; 5.033 MHz with 10 uH gives
@@ -625,7 +626,7 @@ Partial Public Class Form1
             msg = msg + l.ToString("f2") + " uH of inductance is " + c.ToString("f2") + " pf"
             lblTC_msg.Text = msg
         ElseIf rbInd.Checked Then
-            If Not {txtTC_c, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTC_c, txtTC_f}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             c = txtTC_c.Text
             f = txtTC_f.Text
             l = 4 * Math.PI * Math.PI * (f ^ 2) * c
@@ -635,7 +636,7 @@ Partial Public Class Form1
             msg = msg + c.ToString("f2") + " pf of capacitance is " + l.ToString("f2") + " uH"
             lblTC_msg.Text = msg
         ElseIf rbxc.Checked Then
-            If Not {txtTC_c, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTC_c, txtTC_f}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             c = txtTC_c.Text
             ' Converted to farads and hertz so xc comes out in ohms; 100 pF at 7 MHz gives 227.4
             ' ohms.
@@ -648,7 +649,7 @@ Partial Public Class Form1
             msg = "The capacitive reactance of this circuit is " + xc.ToString("f2") + " ohms"
             lblTC_msg.Text = msg
         ElseIf rbxl.Checked Then
-            If Not {txtTC_l, txtTC_f}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+            If Not {txtTC_l, txtTC_f}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             l = txtTC_l.Text
             ' Converted to henries; 10 uH at 7 MHz gives 439.8 ohms.
             l = l * 0.000001
@@ -678,18 +679,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txtSun_Latitude_Leave(sender As Object, e As EventArgs) Handles txtSun_Latitude.Leave
-        TextBoxIsNumewric(txtSun_Latitude)
+        TextBoxIsNumeric(txtSun_Latitude)
     End Sub
 
     Private Sub txtSun_Longitude_Leave(sender As Object, e As EventArgs) Handles txtSun_Longitude.Leave
-        TextBoxIsNumewric(txtSun_Longitude)
+        TextBoxIsNumeric(txtSun_Longitude)
     End Sub
 
     Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
         Dim dtSunrise, dtSolarNoon, dtSunset As Date
         Dim lat, lon As Double
 
-        If Not {txtSun_Latitude, txtSun_Longitude}.All(AddressOf TextBoxIsNumewric) Then Exit Sub
+        If Not {txtSun_Latitude, txtSun_Longitude}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         lat = txtSun_Latitude.Text
         lon = txtSun_Longitude.Text
         Call DoSun(lat, lon, dtSunrise, dtSolarNoon, dtSunset)
@@ -740,7 +741,7 @@ Partial Public Class Form1
         ' empty value makes cboMiscCity_SelectedIndexChanged search by country and city alone.
         RegionCode = ""
         mySQLcmd = "select region from iso3166 where `name`='" & MySqlHelper.EscapeString(selected) & "'"
-        mytable = ExeccuteMysqlQuery(mySQLcmd)
+        mytable = ExecuteMysqlQuery(mySQLcmd)
         ' Rows(0) assumes the country name matched a row. An empty result throws
         ' IndexOutOfRangeException here.
         CountryCode = mytable.Rows(0)("region")
@@ -753,7 +754,7 @@ Partial Public Class Form1
         Else
             mySQLcmd = "select name from fips_104 where `country`='" & MySqlHelper.EscapeString(CountryCode) & "'"
         End If
-        mytable = ExeccuteMysqlQuery(mySQLcmd)
+        mytable = ExecuteMysqlQuery(mySQLcmd)
 
         If mytable.Rows.Count > 0 Then
             cboMiscState.Enabled = True
@@ -765,7 +766,7 @@ Partial Public Class Form1
             ' are then listed for the whole country.
             cboMiscState.Enabled = False
             mySQLcmd = "select city from locations where `country`='" & MySqlHelper.EscapeString(CountryCode) & "'"
-            mytable = ExeccuteMysqlQuery(mySQLcmd)
+            mytable = ExecuteMysqlQuery(mySQLcmd)
 
             If mytable.Rows.Count > 0 Then
                 For Each row As DataRow In mytable.Rows
@@ -799,13 +800,13 @@ Partial Public Class Form1
         Else
             mySQLcmd = "select region from fips_104 where `name`='" & selected & "' and `country`='" & MySqlHelper.EscapeString(CountryCode) & "'"
         End If
-        mytable = ExeccuteMysqlQuery(mySQLcmd)
+        mytable = ExecuteMysqlQuery(mySQLcmd)
         ' RegionCode is stored already escaped, and the city queries below and in
         ' cboMiscCity_SelectedIndexChanged insert it without escaping it again.
         RegionCode = MySqlHelper.EscapeString(mytable.Rows(0)("region").ToString)
 
         mySQLcmd = "select city from locations where `country`='" & MySqlHelper.EscapeString(CountryCode) & "' and `region`='" & RegionCode & "'"
-        mytable = ExeccuteMysqlQuery(mySQLcmd)
+        mytable = ExecuteMysqlQuery(mySQLcmd)
 
         If mytable.Rows.Count > 0 Then
             For Each row As DataRow In mytable.Rows
@@ -816,7 +817,7 @@ Partial Public Class Form1
             ' empty list, and look the chosen city up by country alone.
             RegionCode = ""
             mySQLcmd = "select city from locations where `country`='" & MySqlHelper.EscapeString(CountryCode) & "'"
-            mytable = ExeccuteMysqlQuery(mySQLcmd)
+            mytable = ExecuteMysqlQuery(mySQLcmd)
             For Each row As DataRow In mytable.Rows
                 cboMiscCity.Items.Add(row.Item("city"))
             Next
@@ -832,7 +833,7 @@ Partial Public Class Form1
         Dim selected As String
         Dim mySQLcmd As String
         Dim mytable As New DataTable
-        Dim utc_date As DateTime
+        Dim utc_noon As DateTime
         Dim utc_sunrise As DateTime
         Dim utc_sunset As DateTime
         Dim sunrise, noon, sunset As String
@@ -848,7 +849,7 @@ Partial Public Class Form1
         Else
             mySQLcmd = "select * from locations where `country`='" & MySqlHelper.EscapeString(CountryCode) & "' and `city`='" & selected & "'"
         End If
-        mytable = ExeccuteMysqlQuery(mySQLcmd)
+        mytable = ExecuteMysqlQuery(mySQLcmd)
 
         If mytable.Rows.Count > 0 Then
             Dim s_lat As String
@@ -877,16 +878,16 @@ Partial Public Class Form1
             txt = txt + "Longitude: " + lon.ToString("f6") & "  " & s_lon
             lblSunGeo.Text = txt
 
-            Call DoSun(lat, lon, utc_sunrise, utc_date, utc_sunset)
+            Call DoSun(lat, lon, utc_sunrise, utc_noon, utc_sunset)
 
             sunrise = utc_sunrise.ToString("MM/dd/yyyy HH:mm") + " UTC"
-            noon = utc_date.ToString("MM/dd/yyyy HH:mm") + " UTC"
+            noon = utc_noon.ToString("MM/dd/yyyy HH:mm") + " UTC"
             sunset = utc_sunset.ToString("MM/dd/yyyy HH:mm") & " UTC"
 
             txt = "   Sunrise: " + sunrise + vbCrLf
             txt = txt + "Solar Noon: " + noon + vbCrLf
             txt = txt + "    Sunset: " + sunset
-            lblsunSunrise.Text = txt
+            lblSunSunrise.Text = txt
 
             ' Assigning to Integer rounds the bearings and the mile distance to whole numbers.
             Dim bearing, dist, backbearing As Integer

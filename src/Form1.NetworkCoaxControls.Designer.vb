@@ -3,10 +3,10 @@ Partial Class Form1
 
     Friend WithEvents Label66 As System.Windows.Forms.Label
     Friend WithEvents Label63 As System.Windows.Forms.Label
-    Friend WithEvents lblLent_c1 As System.Windows.Forms.Label
+    Friend WithEvents lblLnet_c1 As System.Windows.Forms.Label
     Friend WithEvents lblLnet_l As System.Windows.Forms.Label
-    Friend WithEvents lblLent_xc As System.Windows.Forms.Label
-    Friend WithEvents lblLent_xl As System.Windows.Forms.Label
+    Friend WithEvents lblLnet_xc As System.Windows.Forms.Label
+    Friend WithEvents lblLnet_xl As System.Windows.Forms.Label
     Friend WithEvents Label59 As System.Windows.Forms.Label
     Friend WithEvents Label60 As System.Windows.Forms.Label
     Friend WithEvents Label61 As System.Windows.Forms.Label
@@ -48,7 +48,7 @@ Partial Class Form1
     Friend WithEvents Label71 As System.Windows.Forms.Label
     Friend WithEvents Label70 As System.Windows.Forms.Label
     Friend WithEvents txtCoax_od As System.Windows.Forms.TextBox
-    Friend WithEvents txtCoas_id As System.Windows.Forms.TextBox
+    Friend WithEvents txtCoax_id As System.Windows.Forms.TextBox
     Friend WithEvents Label69 As System.Windows.Forms.Label
     Friend WithEvents Label68 As System.Windows.Forms.Label
     Friend WithEvents Button13 As System.Windows.Forms.Button

@@ -32,7 +32,7 @@ Partial Public Class Form1
         CountryList = New List(Of String)
         isMysqlAlive = MySQLConnect()
         If isMysqlAlive Then
-            For Each row As DataRow In ExeccuteMysqlQuery("select name from iso3166 order by name").Rows
+            For Each row As DataRow In ExecuteMysqlQuery("select name from iso3166 order by name").Rows
                 CountryList.Add(row("name").ToString)
             Next
         End If
@@ -48,7 +48,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' True when the box holds a number; otherwise tells the user so and returns False.
     ''' </summary>
-    Friend Function TextBoxIsNumewric(box As TextBox) As Boolean
+    Friend Function TextBoxIsNumeric(box As TextBox) As Boolean
         If IsNumeric(box.Text) Then Return True
         MessageBox.Show("The entry must be a number. Please try again.", "Entry Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Return False

@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 Imports System.Deployment.Application
-Imports MaidenheadLocator
+Imports AntCalc.MaidenheadLocator
 Imports System.Drawing.Printing
 Imports MySql.Data.MySqlClient
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -14,7 +14,7 @@ Partial Public Class Form1
     ''' conversion rounds half to even, so 2.5 becomes 2 and 3.5 becomes 4.
     ''' </summary>
     Dim WaveLength As Integer
-    Dim lblWaveLenght As String
+    Dim lblWaveLength As String
     Dim UofM As Double
     Dim lblUofM As String
     ''' <summary>
@@ -25,7 +25,7 @@ Partial Public Class Form1
     Dim StringToPrint As String
     Dim VelocityFactor As Double
     Dim Dielectric As Double
-    Dim gl As Double
+    Dim BoardDielectric As Double
     Dim c_di As Double
     Dim rh_d As Double
     Dim rh_h As Double
@@ -163,11 +163,7 @@ Partial Public Class Form1
     Friend WithEvents lblTLM_l2deg As Label
     Friend WithEvents lblTLM_l1deg As Label
     Friend WithEvents Label18 As Label
-    ''' <summary>
-    ''' VB identifiers ignore case, so label17 and Label17 are the same name and no other member can
-    ''' be declared as Label17.
-    ''' </summary>
-    Friend WithEvents label17 As Label
+    Friend WithEvents Label17 As Label
     Friend WithEvents lblTLM_l2ft As Label
     Friend WithEvents lblTLM_l1ft As Label
     Friend WithEvents Label14 As Label
@@ -241,17 +237,17 @@ Partial Public Class Form1
     Friend WithEvents txtSun_Latitude As TextBox
     Friend WithEvents lblSolarNoon As Label
     Friend WithEvents Label135 As Label
-    Friend WithEvents cbMiscLocation As GroupBox
+    Friend WithEvents gbMiscLocation As GroupBox
     Friend WithEvents cboMiscCountry As ComboBox
     Friend WithEvents Label139 As Label
     Friend WithEvents Label136 As Label
     Friend WithEvents Label131 As Label
     Friend WithEvents cboMiscCity As ComboBox
     Friend WithEvents cboMiscState As ComboBox
-    Friend WithEvents lbMiscOutput As GroupBox
+    Friend WithEvents gbMiscOutput As GroupBox
     Friend WithEvents lblSunCity As Label
     Friend WithEvents lblSunGeo As Label
-    Friend WithEvents lblsunSunrise As Label
+    Friend WithEvents lblSunSunrise As Label
     Friend WithEvents lblSunDistance As Label
     ''' <summary>
     ''' The WebBrowser control wraps the Internet Explorer ActiveX control. It has to be created and

@@ -45,7 +45,7 @@ Module MySQL_Data
     Public Sub MySQLClose()
         conn.Close()
     End Sub
-    Public Function ExeccuteMysqlQuery(sql As String) As DataTable
+    Public Function ExecuteMysqlQuery(sql As String) As DataTable
         Dim dt As New DataTable
         Dim cmd As New MySqlCommand(sql, conn)
         Dim data As MySqlDataReader = cmd.ExecuteReader()

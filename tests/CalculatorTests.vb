@@ -73,13 +73,13 @@ Public Class CalculatorTests
             Dim boxes = {f.txtMobile_freq, f.txtMobile_height, f.txtMobile_ant_dia, f.txtMobile_coil_dia, f.txtMobile_coil_len}
             TypeInto(boxes, "7", "8", "0.5", "2", "4")
             f.Button20.PerformClick()
-            Assert.Equal("29.14 pf", f.lblmobile_c.Text)
+            Assert.Equal("29.14 pf", f.lblMobile_c.Text)
             Assert.Equal("17.74 uh", f.lblMobile_l.Text)
             Assert.Equal("29.5", f.lblMobile_turns.Text)
 
             TypeInto(boxes, "60", "1", "0.5", "2", "4")
             Assert.Equal({"Frequency Error"}, CloseMessageBoxes(Sub() f.Button20.PerformClick()))
-            Assert.Equal("29.14 pf", f.lblmobile_c.Text)
+            Assert.Equal("29.14 pf", f.lblMobile_c.Text)
         End Using
     End Sub
 

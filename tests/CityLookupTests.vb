@@ -30,7 +30,7 @@ Public Class CityLookupTests
 
             Assert.Equal("New York, New York" & vbCrLf & "United States", f.lblSunCity.Text)
             Assert.Equal(" Latitude: 40.712800  N040:42:46.08" & vbCrLf & "Longitude: -74.006000  W074:00:21.60", f.lblSunGeo.Text)
-            Assert.StartsWith("   Sunrise: " & TodaysSunTimes(40.7128, -74.006)(0) & vbCrLf, f.lblsunSunrise.Text)
+            Assert.StartsWith("   Sunrise: " & TodaysSunTimes(40.7128, -74.006)(0) & vbCrLf, f.lblSunSunrise.Text)
             Assert.Equal("Bearing to: 225    Bearing from: 44" & vbCrLf & "Distance: 95 sm     Locator: FN20XR", f.lblSunDistance.Text)
         End Using
     End Sub
@@ -71,7 +71,7 @@ Public Class CityLookupTests
     <Fact>
     Public Sub AReadThatFailsLeavesTheConnectionForTheNextQuery()
         Using f = ShowConnectedForm()
-            Assert.ThrowsAny(Of Exception)(Function() ExeccuteMysqlQuery("select cast('0000-00-00' as datetime)"))
+            Assert.ThrowsAny(Of Exception)(Function() ExecuteMysqlQuery("select cast('0000-00-00' as datetime)"))
             f.cboMiscCountry.SelectedItem = "Monaco"
             Assert.Equal(3, f.cboMiscCity.Items.Count)
         End Using

@@ -32,7 +32,7 @@ Public Class NetworkTests
             TypeInto({f.txtLnet_r1, f.txtLnet_r2, f.txtLnet_freq}, "50", "200", "7")
             f.Button11.PerformClick()
             Assert.Equal({"86.60 ohms", "115.47 ohms", "1.97 uh", "196.90 pf"},
-                         {f.lblLent_xl.Text, f.lblLent_xc.Text, f.lblLnet_l.Text, f.lblLent_c1.Text})
+                         {f.lblLnet_xl.Text, f.lblLnet_xc.Text, f.lblLnet_l.Text, f.lblLnet_c1.Text})
         End Using
     End Sub
 
@@ -58,7 +58,7 @@ Public Class NetworkTests
     <Fact>
     Public Sub CoaxFromItsDimensions()
         Using f = ShowForm(10)
-            TypeInto({f.txtCoax_od, f.txtCoas_id}, "0.285", "0.081")
+            TypeInto({f.txtCoax_od, f.txtCoax_id}, "0.285", "0.081")
             f.Button13.PerformClick()
             Assert.Equal({"49.72 ohms", "0.66", "30.96 pf/ft", "0.0767 uh/ft", "1.54 ns/ft", "13.53 GHz"},
                          {f.lblCoax_zo.Text, f.lblCoax_vf.Text, f.lblCoax_c.Text, f.lblCoax_l.Text, f.lblCoax_td.Text, f.lblCoax_fc.Text})
