@@ -341,7 +341,7 @@ Partial Public Class Form1
         If appEnabled Then
             Dim r1, r2, F, q As Double
             Dim xrf, xrd As Double
-            Dim a, b, c1, c2, l, w As Double
+            Dim a, b, c2, l, w As Double
 
             If Not {txt3EL_r1, txt3EL_r2, txt3EL_freq, txt3EL_q}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
             r1 = txt3EL_r1.Text
@@ -406,16 +406,13 @@ Partial Public Class Form1
         Dim F As Double
         Dim qw As Double
         Dim L As Double
-        Dim psia As Double
         Dim d As Double
-        Dim f_mhz As Double
         Dim ld, nd, ld2, flc, xlc As Double
         Dim di, rd, ml As Double
         Dim turns, xl As Double
 
         If Not {txtMobile_freq, txtMobile_height, txtMobile_ant_dia, txtMobile_coil_dia, txtMobile_coil_len}.All(AddressOf TextBoxIsNumeric) Then Exit Sub
         F = txtMobile_freq.Text
-        f_mhz = txtMobile_freq.Text
         ' A quarter wave in feet, with F in MHz; 7 MHz gives 33.43 ft.
         qw = (234 / F)
         L = txtMobile_height.Text
@@ -445,8 +442,8 @@ Partial Public Class Form1
         xl = (2.73 * (10 ^ -5)) * (F * 12 * L) ^ 2
         ' With f in MHz and C in pF, 1/(2 pi f C) * 1e6 is in ohms, and ml comes out in uH. For
         ' example, 7 MHz, L 8 ft and d 0.5 in give 29.14 pF, 780.3 ohms and 17.74 uH.
-        xlc = ((1 / (2 * Math.PI * f_mhz * flc)) * 1000000)
-        ml = xlc / (2 * Math.PI * f_mhz)
+        xlc = ((1 / (2 * Math.PI * F * flc)) * 1000000)
+        ml = xlc / (2 * Math.PI * F)
 
         rd = di / 2                 'di = coil diameter in inches
         'ld = length of coil in inches
@@ -594,7 +591,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
-        Dim f, c, l, xc, xl, z As Double
+        Dim f, c, l, xc, xl As Double
         Dim msg As String = ""
         ' f = frequency in Mhz
         ' c = capacitance in pf
@@ -643,7 +640,6 @@ Partial Public Class Form1
             c = c * 1.0E-12
             f = txtTC_f.Text
             f = f * 1000000
-            z = txtTC_f.Text
             xc = 1 / (2 * Math.PI * f * c)
 
             msg = "The capacitive reactance of this circuit is " + xc.ToString("f2") + " ohms"
@@ -655,7 +651,6 @@ Partial Public Class Form1
             l = l * 0.000001
             f = txtTC_f.Text
             f = f * 1000000
-            z = txtTC_f.Text
             xl = 2 * Math.PI * l * f
 
             msg = "The inductive reactance of this circuit is " + xl.ToString("f2") + " ohms"
@@ -724,7 +719,7 @@ Partial Public Class Form1
     Private Sub cboMiscCountry_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMiscCountry.SelectedIndexChanged
         Dim selected As String
         Dim mySQLcmd As String
-        Dim mytable As New DataTable
+        Dim mytable As DataTable
 
         selected = cboMiscCountry.SelectedItem
 
@@ -783,7 +778,7 @@ Partial Public Class Form1
 
         Dim selected As String
         Dim mySQLcmd As String
-        Dim mytable As New DataTable
+        Dim mytable As DataTable
 
         ' Escaped once here, then concatenated as it stands into the region query.
         selected = MySqlHelper.EscapeString(cboMiscState.SelectedItem.ToString)
@@ -832,14 +827,13 @@ Partial Public Class Form1
         Dim urlstr As String
         Dim selected As String
         Dim mySQLcmd As String
-        Dim mytable As New DataTable
+        Dim mytable As DataTable
         Dim utc_noon As DateTime
         Dim utc_sunrise As DateTime
         Dim utc_sunset As DateTime
         Dim sunrise, noon, sunset As String
         Dim txt As String
 
-        urlstr = googlemap
         selected = MySqlHelper.EscapeString(cboMiscCity.SelectedItem.ToString)
 
         ' RegionCode is empty when the country has no subdivisions, so the region filter is left
@@ -909,29 +903,23 @@ Partial Public Class Form1
             ' The scroll bar value fills _zm. The same build appears in VScrollBar1_Scroll and
             ' RadioButton58_Click, so keep all three in step.
             urlstr = googlemap.Replace("latitude", station.Lat.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("longitude", station.Long.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
-            Dim uri1 As New Uri(urlstr)
-            WebBrowser1.Url = uri1
+            WebBrowser1.Url = New Uri(urlstr)
         End If
 
     End Sub
 
     Private Sub VScrollBar1_Scroll(sender As Object, e As ScrollEventArgs) Handles VScrollBar1.Scroll
         Dim urlstr As String
-        Dim uri1 As Uri
         urlstr = googlemap.Replace("latitude", station.Lat.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("longitude", station.Long.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
-        uri1 = New Uri(urlstr)
-        WebBrowser1.Url = uri1
+        WebBrowser1.Url = New Uri(urlstr)
     End Sub
 
     Private Sub RadioButton58_Click(sender As Object, e As EventArgs) Handles RadioButton58.Click, RadioButton59.Click, RadioButton60.Click, RadioButton61.Click
-        Dim rb As RadioButton
-        rb = CType(sender, RadioButton)
         ' One handler serves four buttons, and each button's Tag selects the Maps entry.
-        MapType = rb.Tag
+        MapType = CType(sender, RadioButton).Tag
 
         Dim urlstr As String = googlemap.Replace("latitude", station.Lat.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("longitude", station.Long.ToString(Globalization.CultureInfo.InvariantCulture)).Replace("_zm", VScrollBar1.Value.ToString).Replace("_map", Maps(MapType))
-        Dim uri1 As New Uri(urlstr)
-        WebBrowser1.Url = uri1
+        WebBrowser1.Url = New Uri(urlstr)
     End Sub
 
     Private Sub Label52_Click(sender As Object, e As EventArgs) Handles Label52.Click

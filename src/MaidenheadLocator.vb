@@ -103,7 +103,7 @@ Public Class MaidenheadLocator
         fifth = CUShort(Math.Truncate(24 * Lat))
         loc(4) = Chr(65 + fourth)
         loc(5) = Chr(65 + fifth)
-        Return CStr(loc(0)) & CStr(loc(1)) & CStr(loc(2)) & CStr(loc(3)) & CStr(loc(4)) & CStr(loc(5))
+        Return New String(loc)
     End Function
     Public Shared Function RadToDeg(rad As Double) As Double
         Return rad / Math.PI * 180.0#

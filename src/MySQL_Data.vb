@@ -16,8 +16,7 @@ Module MySQL_Data
             mySqlCommand.ExecuteNonQuery()
             Return True
         Catch ex As MySqlException
-            Dim msg As String = ex.Message
-            MessageBox.Show(msg)
+            MessageBox.Show(ex.Message)
             Return False
         End Try
     End Function
