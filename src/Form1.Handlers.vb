@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtCoas_id_Leave(sender As Object, e As EventArgs) Handles txtCoax_id.Leave, txtCoax_od.Leave, txtInv_freq.Leave, txtInv_r1.Leave, txtInv_r2.Leave, txtLnet_freq.Leave, txtLnet_r1.Leave, txtPI_freq.Leave, txtPI_r1.Leave, txtPI_r2.Leave, txtRev_freq.Leave, txtRev_r1.Leave, txtRev_r2.Leave, txtSplitCapR2.Leave, txtSplitCap_freq.Leave, txtSplitCap_q.Leave, txtSplitCap_r1.Leave, txtTL_coax_id.Leave, txtTL_coax_od.Leave
+    Private Sub txtCoax_id_Leave(sender As Object, e As EventArgs) Handles txtCoax_id.Leave, txtCoax_od.Leave, txtInv_freq.Leave, txtInv_r1.Leave, txtInv_r2.Leave, txtLnet_freq.Leave, txtLnet_r1.Leave, txtPI_freq.Leave, txtPI_r1.Leave, txtPI_r2.Leave, txtRev_freq.Leave, txtRev_r1.Leave, txtRev_r2.Leave, txtSplitCapR2.Leave, txtSplitCap_freq.Leave, txtSplitCap_q.Leave, txtSplitCap_r1.Leave, txtTL_coax_id.Leave, txtTL_coax_od.Leave
         TextBoxIsNumeric(sender)
     End Sub
 
